@@ -1,5 +1,3 @@
-Imports System.Linq
-
 ''' <summary>
 ''' Answers the dialogs that the code under test opens itself, in the order they open. A timer,
 ''' which ticks inside their modal loops, hands each new form to the next answer and notes its
