@@ -193,11 +193,13 @@ Public Class cHanko
         ' FileMode.Open throws if the settings file does not exist.
         Dim fsRead As New FileStream(FileFullPath, FileMode.Open)
 
-        ' 読み込みと逆シリアル化
-        basHanko = CType(xsr.Deserialize(fsRead), cBaseHanko)
-
-        ' 閉じる
-        fsRead.Close()
+        Try
+            ' 読み込みと逆シリアル化
+            basHanko = CType(xsr.Deserialize(fsRead), cBaseHanko)
+        Finally
+            ' 閉じる
+            fsRead.Close()
+        End Try
 
         With Hanko
             .ImageColor = basHanko.ImageColor
