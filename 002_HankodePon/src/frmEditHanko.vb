@@ -469,7 +469,7 @@ Public Class frmEditHanko
         Call DayNowControl()
     End Sub
 
-    Private Sub cmbtxtDayFormat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDayFormat.SelectedIndexChanged
+    Private Sub cmbDayFormat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDayFormat.SelectedIndexChanged
         Hanko.DayFormat = cmbDayFormat.SelectedItem
         Call DayNowControl()
     End Sub
