@@ -544,12 +544,12 @@ Public Class frmEditHanko
     ''' <remarks></remarks>
     Private Sub DayNowControl()
         If Hanko.DayVisible = True Then
-            Dim DayText As Date
+            Dim DayDate As Date
             ' The current text is parsed before DayText is overwritten, so it can be reformatted
             ' in the new format. Text that IsDate rejects is left unchanged.
             Dim DayTextValid As Boolean = IsDate(Hanko.DayText)
             If DayTextValid Then
-                DayText = CDate(Hanko.DayText)
+                DayDate = CDate(Hanko.DayText)
             End If
             If Hanko.DayGetNow = True Then
                 Hanko.DayText = Format(Now, Hanko.DayFormat)
@@ -565,7 +565,7 @@ Public Class frmEditHanko
                 End If
             Else
                 If DayTextValid Then
-                    Hanko.DayText = Format(DayText, Hanko.DayFormat)
+                    Hanko.DayText = Format(DayDate, Hanko.DayFormat)
                 End If
                 If cmbEditChar.SelectedIndex > 3 Then
                     txtCharText.Text = Hanko.DayText
