@@ -143,7 +143,7 @@ Public Class frmEditHanko
             nudDayLineHeight.Enabled = False
             nudDayLineThick.Enabled = False
 
-            ' Types 0 has no date line. Remove does nothing when the entry is not present.
+            ' Type 0 has no date line. Remove does nothing when the entry is not present.
             cmbEditChar.Items.Remove("日付")
 
             chkDayGetNow.Enabled = False
